@@ -1,8 +1,8 @@
 Partial Public Class Form1Book
     Inherits System.Windows.Forms.Form
 
-    Private Table_Bible As DataTable
-    Private Table_BofM As DataTable
+    Private Table_Bible As New DataTable
+    Private Table_BofM As New DataTable
     Private Tree As TreeView
     Private Table As DataTable
     Private Book As String
@@ -191,6 +191,27 @@ Partial Public Class Form1Book
                 Label_Book.Text = Tree.SelectedNode.Parent.Name
             End If
         End If
+    End Sub
+    ''' <summary>
+    ''' Adds a node for each book of Book_Table, named by its BookTitle, holding a node for each of
+    ''' its chapters in row order, named by the chapter without leading zeros. A book of one chapter
+    ''' is a single node named "1".
+    ''' </summary>
+    Private Sub Fill_Tree(ByVal Book_Tree As TreeView, ByVal Book_Table As DataTable)
+        For Each Row As DataRow In Book_Table.Rows
+            Dim Title As String = Row("BookTitle")
+            Dim Chapter As String = Replace(LTrim(Replace(Row("Chapter"), "0", " ")), " ", "0")
+            If Not Book_Tree.Nodes.ContainsKey(Title) Then Book_Tree.Nodes.Add(Title, Title)
+            If Not Book_Tree.Nodes(Title).Nodes.ContainsKey(Chapter) Then Book_Tree.Nodes(Title).Nodes.Add(Chapter, "Chapter " & Chapter).Tag = "chapter"
+        Next
+        For Each Book_Node As TreeNode In Book_Tree.Nodes
+            Book_Node.LastNode.Tag = "last_chapter"
+            If Book_Node.Nodes.Count = 1 And Book_Node.LastNode.Name = "1" Then
+                Book_Node.Name = "1"
+                Book_Node.Tag = "only_chapter"
+                Book_Node.Nodes.Clear()
+            End If
+        Next
     End Sub
     ''' <summary>
     ''' With Search_Verse False the whole chapter is rebuilt. With True only verse Verse_Number is

@@ -94,6 +94,8 @@ Partial Public Class Form1Book
         cn1.Open()
         dp2.Fill(Table_BofM)
         cn1.Close()
+        Fill_Tree(Tree_Bible, Table_Bible)
+        Fill_Tree(Tree_BofM, Table_BofM)
         TextBox_Search.Select()
     End Sub
 
@@ -109,7 +111,7 @@ Partial Public Class Form1Book
 
     End Sub
 
-    Private Sub Search()
+    Private Sub Search() Handles Button_Search.Click
         ' Clears both tree selections before the results are replaced.
         Tree_BofM.SelectedNode = Nothing
         Tree_Bible.SelectedNode = Nothing
@@ -220,10 +222,9 @@ Partial Public Class Form1Book
 
     Private Sub Multiple_Word_Search()
         Dim book_text As String
-        ' Consecutive separators give empty entries, so "faith, hope" splits into "faith", "" and
-        ' "hope".
+        ' Empty entries are dropped, so "faith, hope" splits into "faith" and "hope".
         Dim book_text_split As Char() = New Char() {" "c, ","c, "."c, ";"c}
         book_text = TextBox_Search.Text
-        Text_Words = book_text.Split(book_text_split)
+        Text_Words = book_text.Split(book_text_split, StringSplitOptions.RemoveEmptyEntries)
     End Sub
 End Class
