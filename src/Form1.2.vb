@@ -48,7 +48,7 @@ Partial Public Class Form1
             Book = "Hosea" And Chapter_Number = "14" Or
             Book = "Joel" And Chapter_Number = "3" Or
             Book = "Amos" And Chapter_Number = "9" Or
-            Book = "Obadiah" And Chapter_Number = "21" Or
+            Book = "Obadiah" Or
             Book = "Jonah" And Chapter_Number = "4" Or
             Book = "Micah" And Chapter_Number = "7" Or
             Book = "Nahum" And Chapter_Number = "3" Or
@@ -71,8 +71,8 @@ Partial Public Class Form1
             Book = "Colossians" And Chapter_Number = "4" Or
             Book = "1 Thessalonians" And Chapter_Number = "5" Or
             Book = "2 Thessalonians" And Chapter_Number = "3" Or
-            Book = "1 Timothy" And Chapter_Number = "5" Or
-            Book = "2 Timothy" And Chapter_Number = "3" Or
+            Book = "1 Timothy" And Chapter_Number = "6" Or
+            Book = "2 Timothy" And Chapter_Number = "4" Or
             Book = "Titus" And Chapter_Number = "3" Or
             Book = "Philemon" Or
             Book = "Hebrews" And Chapter_Number = "13" Or

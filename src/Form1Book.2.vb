@@ -22,6 +22,8 @@ Partial Public Class Form1Book
         Dim Chapter As String
         Dim Verse As String
         Dim Display As Boolean
+        ' One bold font serves every link of this search.
+        Dim Link_Font As New Font(RichTextBoxEx_BrowseResults.Font, FontStyle.Bold)
 
         ' Update_Browse_Results sets Search_Results_Displayed back to False when a chapter is
         ' shown.
@@ -52,7 +54,7 @@ Partial Public Class Form1Book
                 If Not Chapter = "" Then
                     ' The bold font marks the link so Highlight_Words can tell references from
                     ' verse text.
-                    RichTextBoxEx_BrowseResults.SelectionFont = New Font(RichTextBoxEx_BrowseResults.Font, FontStyle.Bold)
+                    RichTextBoxEx_BrowseResults.SelectionFont = Link_Font
                     ' RichTextBoxEx_LinkClicked parses this "BookTitle Chapter:Verse" text back
                     ' into book, chapter and verse, so both must keep the same format.
                     RichTextBoxEx_BrowseResults.InsertLink(Row("BookTitle") & " " & Chapter & ":" & Verse)

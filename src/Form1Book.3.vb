@@ -452,6 +452,8 @@ Partial Public Class Form1Book
 
         'Convert the string into an integer to see if it is a number and therefore a chapter number
         If Int32.TryParse(Text, Number) Then
+            ' A negative chapter is checked as 0, which every book rejects.
+            If Number < 0 Then Text = "0"
 
             'Check the book versus chapter number to see the chapter number exists
             If String.Compare(Me.Book, "Genesis", True) = 0 And Convert.ToInt32(Text) <= 50 And Convert.ToInt32(Text) <> 0 Or _
