@@ -76,7 +76,7 @@ Partial Public Class Form1
     Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim da, da2 As OleDbDataAdapter
-        Dim cmd As New OleDbCommand
+        Dim cmd As OleDbCommand
         Dim con As OleDbConnection
         Dim strSQL As String
 

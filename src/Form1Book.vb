@@ -1,4 +1,3 @@
-Imports System.Text.RegularExpressions
 Imports System.Data.OleDb
 
 Partial Public Class Form1Book
@@ -75,7 +74,7 @@ Partial Public Class Form1Book
 
         Dim dp1 As OleDbDataAdapter
         Dim dp2 As OleDbDataAdapter
-        Dim cmd1 As New OleDbCommand
+        Dim cmd1 As OleDbCommand
         Dim cn1 As OleDbConnection
         Dim sqlString1 As String
         sqlString1 = "SELECT BookTitle, Chapter, Verse, TextData FROM BibleTable"

@@ -33,9 +33,6 @@ Namespace Global.System.Data.OleDb
         Friend ReadOnly CommandText As String
         Friend ReadOnly Connection As OleDbConnection
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal commandText As String, ByVal connection As OleDbConnection)
             Me.CommandText = commandText
             Me.Connection = connection
