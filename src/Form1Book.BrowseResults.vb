@@ -8,12 +8,12 @@ Partial Public Class Form1Book
     Private Book As String
     Private Chapter_Number As String
     Private Verse_Number As String
-    Private Number_Search_Finds As String
+    Private Number_Search_Finds As Integer
     Private Verse_Not_Valid As Boolean
     Private Search_Results_Displayed As Boolean
     Private Saved_Search_Text As String
     Private Scroll_Position As Integer
-    Private Text_Words As System.Array
+    Private Text_Words As String()
 
     Private Sub Search_and_Append(ByVal strName As String)
 

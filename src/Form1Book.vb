@@ -207,14 +207,14 @@ Partial Public Class Form1Book
                 For i = 3 To Book_Char.Length - 1
                     Book_Char(i) = Char.ToLower(Book_Char(i))
                 Next
-                Label_Book.Text = Convert.ToString(New String(Book_Char))
+                Label_Book.Text = New String(Book_Char)
             Else
                 ' Both "genesis" and "GENESIS" become "Genesis".
                 Book_Char(0) = Char.ToUpper(Book_Char(0))
                 For i = 1 To Book_Char.Length - 1
                     Book_Char(i) = Char.ToLower(Book_Char(i))
                 Next
-                Label_Book.Text = Convert.ToString(New String(Book_Char))
+                Label_Book.Text = New String(Book_Char)
             End If
         End If
     End Sub
