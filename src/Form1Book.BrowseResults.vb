@@ -65,21 +65,21 @@ Partial Public Class Form1Book
         Next
         RichTextBoxEx_BrowseResults.Visible = True
     End Sub
-    Public Sub Highlight_Words(ByVal strName As String)
+    Public Sub Highlight_Words(ByVal strWord As String)
 
-        Dim count As Integer
-        count = 0
+        Dim Start As Integer
+        Start = 0
 
         Dim index As Integer = -1
 
         ' Searching again from index + 1 also finds overlapping matches. RichTextBoxFinds.None
         ' makes the match ignore case.
-        While (InlineAssignHelper(index, RichTextBoxEx_BrowseResults.Find(strName, count, RichTextBoxFinds.None)) > -1)
+        While (InlineAssignHelper(index, RichTextBoxEx_BrowseResults.Find(strWord, Start, RichTextBoxFinds.None)) > -1)
             ' The reference links are bold, so only verse text gets shaded.
             If RichTextBoxEx_BrowseResults.SelectionFont.Bold <> True Then
                 RichTextBoxEx_BrowseResults.SelectionBackColor = Color.LightGray
             End If
-            count = index + 1
+            Start = index + 1
         End While
     End Sub
 #Disable Warning IDE1006 ' Naming Styles
@@ -96,24 +96,24 @@ Partial Public Class Form1Book
 
         ' Store vertical scroll position before highlight (moves text to center of screen)
         Scroll_Position = RichTextBoxEx_BrowseResults.GetCharIndexFromPosition(New Drawing.Point(0, 0))
-        Dim Space As Integer
-        ' Space holds the zero-based index of the colon, since InStr counts from 1. For "John
-        ' 3:16" it is 6.
-        Space = InStr(1, e.LinkText, ":", CompareMethod.Text) - 1
-        Dim Start_BookTitle As Integer
+        Dim Colon_Position As Integer
+        ' Colon_Position holds the zero-based index of the colon, since InStr counts from 1. For
+        ' "John 3:16" it is 6.
+        Colon_Position = InStr(1, e.LinkText, ":", CompareMethod.Text) - 1
+        Dim End_BookTitle As Integer
         ' Looks back for the space before a chapter of one to three digits. For "John 3:16" index
         ' 4 is a space, so Book is "John", the chapter is "3" and the verse is "16". A chapter of
-        ' four or more digits leaves Start_BookTitle at 0, so Book comes out empty.
-        If e.LinkText.Substring(Space - 2, 1) = " " Then
-            Start_BookTitle = Space - 2
-        ElseIf e.LinkText.Substring(Space - 3, 1) = " " Then
-            Start_BookTitle = Space - 3
-        ElseIf e.LinkText.Substring(Space - 4, 1) = " " Then
-            Start_BookTitle = Space - 4
+        ' four or more digits leaves End_BookTitle at 0, so Book comes out empty.
+        If e.LinkText.Substring(Colon_Position - 2, 1) = " " Then
+            End_BookTitle = Colon_Position - 2
+        ElseIf e.LinkText.Substring(Colon_Position - 3, 1) = " " Then
+            End_BookTitle = Colon_Position - 3
+        ElseIf e.LinkText.Substring(Colon_Position - 4, 1) = " " Then
+            End_BookTitle = Colon_Position - 4
         End If
-        Book = e.LinkText.Substring(0, Start_BookTitle)
-        Chapter_Number = e.LinkText.Substring(Start_BookTitle + 1, Space - Start_BookTitle - 1)
-        Verse_Number = e.LinkText.Substring(Space + 1)
+        Book = e.LinkText.Substring(0, End_BookTitle)
+        Chapter_Number = e.LinkText.Substring(End_BookTitle + 1, Colon_Position - End_BookTitle - 1)
+        Verse_Number = e.LinkText.Substring(Colon_Position + 1)
 
         ' These titles select the second book's tree and table, and any other title falls to the
         ' Bible. A new title here also needs its last chapter in Update_Prev_Next.
